@@ -1,3 +1,4 @@
+<Serializable()> _
 Public Class LoginResultClass
     ''' <summary>
     ''' Unset, this reads as WrongPassWord, the zero member.

@@ -3,6 +3,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' Text, icon and buttons for a Windows Forms message box.
 ''' </summary>
+<Serializable()> _
 Public Class MessageBoxClass
 
     Private strTitle As String

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The constructor assigns a fresh GUID Id and sets Status to Disconnected.
 ''' </summary>
+<Serializable()> _
 Public Class NetworkDriveClass
 	Public Sub New()
 		strId = System.Guid.NewGuid.ToString()

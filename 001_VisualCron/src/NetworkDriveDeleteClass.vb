@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Unlike NetworkDriveClass, this class generates no Id, so Id stays Nothing until it is set.
 ''' </summary>
+<Serializable()> _
 Public Class NetworkDriveDeleteClass
 
 	Private strId As String

@@ -3,6 +3,7 @@
 ''' arrays, while addresses and flags stay plain values.
 ''' </summary>
 <DoNotObfuscate()> _
+<Serializable()> _
 Public Class ServerSettingsClass
 
     Private bolServerOn As Boolean

@@ -4,7 +4,7 @@
     ''' <summary>
     ''' Linear search by Id; the first match wins, and an unknown Id reads as Nothing.
     ''' </summary>
-    Default Public Property Key(ByVal Id As String) As TaskClass
+    Default Public Overloads Property Key(ByVal Id As String) As TaskClass
         Get
             For n As Integer = 0 To Me.Count - 1
                 If Id = Me.Item(n).Id Then
@@ -22,6 +22,15 @@
                 End If
             Next
             Throw New NullReferenceException
+        End Set
+    End Property
+
+    Default Public Overloads Property Key(ByVal Index As Integer) As TaskClass
+        Get
+            Return Me.Item(Index)
+        End Get
+        Set(ByVal value As TaskClass)
+            Me.Item(Index) = value
         End Set
     End Property
 

@@ -2,6 +2,7 @@
 ''' SMTP settings for a test e-mail. Host, user name and password are plain strings here, while
 ''' ServerSettingsClass holds the same settings as byte arrays.
 ''' </summary>
+<Serializable()> _
 Public Class TestEmailClass
 
     Private strSMTPHost As String

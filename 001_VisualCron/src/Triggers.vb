@@ -1,6 +1,6 @@
 <System.Serializable(), System.Xml.Serialization.XmlInclude(GetType(TriggerClass))> Public Class Triggers
     Inherits Generic.List(Of TriggerClass)
-    Default Public Property Key(ByVal Id As String) As TriggerClass
+    Default Public Overloads Property Key(ByVal Id As String) As TriggerClass
         Get
             For n As Integer = 0 To Me.Count - 1
                 If Id = Me.Item(n).Id Then
@@ -17,6 +17,15 @@
                 End If
             Next
             Throw New NullReferenceException
+        End Set
+    End Property
+
+    Default Public Overloads Property Key(ByVal Index As Integer) As TriggerClass
+        Get
+            Return Me.Item(Index)
+        End Get
+        Set(ByVal value As TriggerClass)
+            Me.Item(Index) = value
         End Set
     End Property
 

@@ -96,9 +96,9 @@ Public Class Form1
             JobClass.Triggers.Add(Trigger)
             Trigger.Id = Guid.NewGuid.ToString
             Trigger.JobId = JobClass.Id
-            Trigger.TriggerType = VisualCron.TriggerClass.TriggerT.TimeTrigger
+            Trigger.TriggerType = VisualCron.TriggerClass.TriggerT.TimeType
             Trigger.TTime = New VisualCron.TimeClass
-            Trigger.TTime.TimeTriggerType = VisualCron.TimeClass.TimeTriggerT.Calendar
+            Trigger.TTime.TimeTriggerType = VisualCron.TimeClass.TimeTriggerT.Custom
             Trigger.TTime.AllDays = Job.AllDays
             Trigger.TTime.AllHours = Job.AllHours
             Trigger.TTime.AllMinutes = Job.AllMinutes
@@ -187,7 +187,7 @@ Public Class Form1
                         Task.Execute.NetworkCredential = NetworkCredential.Id
                     End If
                 Case VisualCronService.JobAPI.Types.HTTP
-                    Task.TaskType = VisualCron.TaskClass.TaskT.HTTPRequest
+                    Task.TaskType = VisualCron.TaskClass.TaskT.HTTP
                     Task.HTTP = New VisualCron.TaskHTTPClass
                     Task.HTTP.Method = Job.HTTPMethod
                     Task.HTTP.Parameters = Job.HTTPParameters
@@ -195,15 +195,15 @@ Public Class Form1
                     Task.HTTP.URL = Job.HTTPURL
                     Task.HTTP.NetworkCredential = Job.HTTPNetworkCredential
                 Case VisualCronService.JobAPI.Types.KillProcess
-                Case VisualCronService.JobAPI.Types.Notification
-                    Task.TaskType = VisualCron.TaskClass.TaskT.StopService
+                    Task.TaskType = VisualCron.TaskClass.TaskT.Kill
                     Task.Kill = New VisualCron.TaskKillClass
                     Task.Kill.KillType = Job.KillType
                     Task.Kill.ProcessToKill = Job.ProcessToKill
                     Task.Kill.ProcessToKillCaseSensitive = Job.ProcessToKillCaseSensitive
+                Case VisualCronService.JobAPI.Types.Notification
                 Case VisualCronService.JobAPI.Types.Service
                 Case VisualCronService.JobAPI.Types.SendKeys
-                    Task.TaskType = VisualCron.TaskClass.TaskT.StartService
+                    Task.TaskType = VisualCron.TaskClass.TaskT.SendKeys
 
                     Task.SendKeys = New VisualCron.TaskSendKeysClass
                     Task.SendKeys.SendKeysType = Job.SendKeysType
