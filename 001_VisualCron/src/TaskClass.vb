@@ -231,6 +231,10 @@ Public Class TaskClass
             SystemLock = New TaskSystemLockClass
         End If
 
+        If SystemUnLock Is Nothing Then
+            SystemUnLock = New TaskSystemUnLockClass
+        End If
+
         If SystemShutdown Is Nothing Then
             SystemShutdown = New TaskSystemShutdownClass
         End If
