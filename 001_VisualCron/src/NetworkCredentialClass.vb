@@ -1,7 +1,7 @@
 ''' <summary>
-''' This class is not Serializable. Its credential parts are held as byte arrays, kept and returned
-''' by reference.
+''' Its credential parts are held as byte arrays, kept and returned by reference.
 ''' </summary>
+<Serializable()> _
 Public Class NetworkCredentialClass
 	Public Sub New()
 		' Each new instance gets a fresh GUID string as its Id. Setting Id afterwards replaces it.
