@@ -605,10 +605,8 @@ Public Class DSConditions
             Me.columnConditionTypeImage = New Global.System.Data.DataColumn("ConditionTypeImage", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnConditionTypeImage)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnId}, true))
-            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint2", New Global.System.Data.DataColumn() {Me.columnCollectionId}, false))
             Me.columnId.AllowDBNull = false
             Me.columnId.Unique = true
-            Me.columnCollectionId.Unique = true
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
