@@ -3,7 +3,7 @@ Imports System.Text
 
 ' Stand-in for the old version's service classes: encrypts text to bytes under a key held here.
 Public Class EncryptionAPI
-    Private Shared ReadOnly bytKey() As Byte = Encoding.UTF8.GetBytes("VisualCronService stand-in key!!")
+    Private Shared ReadOnly bytKey() As Byte = Encoding.UTF8.GetBytes("old service stand-in AES-256 key")
     Private Shared ReadOnly bytIV() As Byte = Encoding.UTF8.GetBytes("stand-in vector!")
 
     Public Shared Function EncryptToByte(ByVal strText As String) As Byte()
