@@ -183,9 +183,15 @@ Public Class ConverterTests
         job.UserName = {10, 11}
         job.PassWord = {12}
         job.Domain = "CORPDOMAIN"
-        WriteJobs(job)
+        Dim sameAccount = OldJob("report", VisualCronService.JobAPI.Types.CmdLine)
+        sameAccount.UseCredentials = True
+        sameAccount.UserName = {10, 11}
+        sameAccount.PassWord = {12}
+        sameAccount.Domain = "CORPDOMAIN"
+        WriteJobs(job, sameAccount)
         Click(form, "btnStart")
 
+        Assert.Equal({"Done"}, Click(form, "btnSave"))
         Assert.Equal({"Done"}, Click(form, "btnSave"))
         Dim credentials = ReadBack(Of NetworkCredentialClass())("networkcredentials.xml")
         Assert.Equal(2, credentials.Length)
@@ -195,9 +201,12 @@ Public Class ConverterTests
         Assert.NotEmpty(created.Domain)
         Assert.DoesNotContain("CORPDOMAIN", File.ReadAllText("networkcredentials.xml"))
         Assert.DoesNotContain("CORPDOMAIN", Text.Encoding.UTF8.GetString(created.Domain))
-        Dim execute = ReadBack(Of JobClass())("jobs.xml").Single.Tasks(0).Execute
+        Dim saved = ReadBack(Of JobClass())("jobs.xml").ToDictionary(Function(j) j.Id)
+        Assert.Equal(2, saved.Count)
+        Dim execute = saved("cmd").Tasks(0).Execute
         Assert.True(execute.UseCredentials)
         Assert.Equal(TaskExecuteClass.LogonT.NetworkCredentialsOnly, execute.LogonType)
         Assert.Equal(created.Id, execute.NetworkCredential)
+        Assert.Equal(created.Id, saved("report").Tasks(0).Execute.NetworkCredential)
     End Sub
 End Class

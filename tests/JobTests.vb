@@ -17,6 +17,9 @@ Public Class JobTests
     <Fact>
     Public Sub CloneType_CopiesTasksTriggersNotificationsStatsAndTimeOut()
         Dim job = JobWithTwoOfEach()
+        job.Test = True
+        job.Conditions.Add("disk")
+        job.TimeExceptions.Add("holidays")
         job.StartNotifications.Add("mail")
         job.TimeOut.Hours = 2
         job.Stats.NoExecutes = 5
@@ -25,6 +28,11 @@ Public Class JobTests
         Dim copy = job.CloneType
         Assert.Equal(job.Id, copy.Id)
         Assert.Equal("Backup", copy.Name)
+        Assert.True(copy.Test)
+        copy.Conditions.Clear()
+        copy.TimeExceptions.Add("weekends")
+        Assert.Equal({"disk"}, job.Conditions)
+        Assert.Equal({"holidays"}, job.TimeExceptions.Cast(Of String))
         Assert.NotSame(job.Tasks(0), copy.Tasks(0))
         Assert.Equal(job.Tasks(1).Id, copy.Tasks(1).Id)
         Assert.NotSame(job.Triggers, copy.Triggers)

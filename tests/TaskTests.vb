@@ -16,6 +16,8 @@ Public Class TaskTests
         task.Archive.ArchiveItems.Add(New ArchiveItemClass)
         task.CopyFile.FileCopyItems.Add(New TaskCopyFileItemClass)
         task.PGP.Recipients.Add(New PGPUserItemClass)
+        task.Email.Attachments.Add(New AttachmentClass)
+        task.SQL.Parameters.Add(New SQLParameterClass)
         task.Stats.Result = "Success"
         task.Stats.NoExecutes = 4
         task.Stats.ExitCode = 1
@@ -33,6 +35,10 @@ Public Class TaskTests
         Assert.NotSame(task.Archive.ArchiveItems(0), copy.Archive.ArchiveItems(0))
         Assert.NotSame(task.CopyFile.FileCopyItems(0), copy.CopyFile.FileCopyItems(0))
         Assert.NotSame(task.PGP.Recipients(0), copy.PGP.Recipients(0))
+        copy.Email.Attachments.Clear()
+        copy.SQL.Parameters.Clear()
+        Assert.Single(task.Email.Attachments)
+        Assert.Single(task.SQL.Parameters)
         Assert.Equal({"Not run yet", "0", "0", "Waiting"}, {copy.Stats.Result, CStr(copy.Stats.NoExecutes), CStr(copy.Stats.ExitCode), copy.Stats.Status.ToString})
         Assert.Equal({"Success", "4", "1", "Running"}, {task.Stats.Result, CStr(task.Stats.NoExecutes), CStr(task.Stats.ExitCode), task.Stats.Status.ToString})
     End Sub

@@ -13,6 +13,9 @@ Public Class TriggerTests
         time.TimeOutMinutes = 90
         time.Result = New TriggerResultClass
         Dim [event] = job.NewTrigger(TriggerClass.TriggerT.EventType)
+        [event].TEvent.FileEvent.NotifyFilters.Add(IO.NotifyFilters.LastWrite)
+        [event].TEvent.FileEvent.ChangeTypes.Add(IO.WatcherChangeTypes.Created)
+        [event].TEvent.ServiceEvent.ServiceStatusArray.Add(ServiceProcess.ServiceControllerStatus.Stopped)
         job.Triggers.AddRange({time, [event]})
         Assert.Same(time, job.Triggers.CloneType(0))
 
@@ -26,6 +29,10 @@ Public Class TriggerTests
         For Each part In EventParts
             Assert.False(part.GetValue([event].TEvent) Is part.GetValue(eventCopy.TEvent), part.Name)
         Next
+        eventCopy.TEvent.FileEvent.NotifyFilters.Clear()
+        eventCopy.TEvent.FileEvent.ChangeTypes.Clear()
+        eventCopy.TEvent.ServiceEvent.ServiceStatusArray.Clear()
+        Assert.Equal({1, 1, 1}, {[event].TEvent.FileEvent.NotifyFilters.Count, [event].TEvent.FileEvent.ChangeTypes.Count, [event].TEvent.ServiceEvent.ServiceStatusArray.Count})
     End Sub
 
     <Fact>
@@ -70,16 +77,22 @@ Public Class TriggerTests
     End Sub
 
     <Fact>
-    Public Sub TimeExceptionClone_CopiesFieldsAndSharesArrays_CollectionCloneStartsEmpty()
+    Public Sub TimeExceptionClone_CopiesFieldsAndArrays_CollectionCloneCopiesItsExceptions()
         Dim exception As New TimeExceptionClass With {.Name = "holiday", .Id = "1", .CollectionId = "c", .AllDays = False, .DayBetweenStart = 3}
+        exception.Days(24) = True
         Dim copy As TimeExceptionClass = exception.Clone
         Assert.Equal({"holiday", "1", "c", "False", "3"}, {copy.Name, copy.Id, copy.CollectionId, CStr(copy.AllDays), CStr(copy.DayBetweenStart)})
-        Assert.Same(exception.Days, copy.Days)
+        copy.Days(24) = False
+        copy.Years(0) = 2009
+        Assert.True(exception.Days(24))
+        Assert.Equal(0, exception.Years(0))
 
         Dim collection As New TimeExceptionCollectionClass With {.Id = "c", .Name = "holidays", .Description = "public"}
         collection.TimeExceptions.Add(exception)
         Dim collectionCopy As TimeExceptionCollectionClass = collection.Clone
         Assert.Equal({"c", "holidays", "public"}, {collectionCopy.Id, collectionCopy.Name, collectionCopy.Description})
-        Assert.Empty(collectionCopy.TimeExceptions)
+        Dim exceptionCopy As TimeExceptionClass = collectionCopy.TimeExceptions.Cast(Of TimeExceptionClass).Single
+        Assert.NotSame(exception, exceptionCopy)
+        Assert.Equal("holiday", exceptionCopy.Name)
     End Sub
 End Class

@@ -215,7 +215,8 @@ Public Class JobClass
             .Id = Me.Id
             .Name = Me.Name
             .Description = Me.Description
-            .Conditions = Me.Conditions
+            .Test = Me.Test
+            .Conditions = New List(Of String)(Me.Conditions)
             ' Tasks, triggers, notifications, stats and timeout are assigned through
             ' CloneType.
             .Tasks = Me.Tasks.CloneType
@@ -230,7 +231,7 @@ Public Class JobClass
             .RunMissed = Me.RunMissed
             .RunRandomValue = Me.RunRandomValue
             .RunTasksInOrder = Me.RunTasksInOrder
-            .TimeExceptions = Me.TimeExceptions
+            .TimeExceptions = CType(Me.TimeExceptions.Clone, ArrayList)
             .UseRunRandomValue = Me.UseRunRandomValue
             .NotStartIfRunning = Me.NotStartIfRunning
             .CreatedBy = Me.CreatedBy

@@ -191,6 +191,8 @@ Public Class TaskEmailClass
 #End Region
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Return Me.MemberwiseClone
+        Dim Lv_Clone As TaskEmailClass = CType(Me.MemberwiseClone, TaskEmailClass)
+        Lv_Clone.Attachments = New List(Of AttachmentClass)(Me.Attachments)
+        Return Lv_Clone
     End Function
 End Class

@@ -69,7 +69,9 @@ Public Class TaskSQLClass
 #End Region
 #Region "Methods"
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Return Me.MemberwiseClone
+        Dim Lv_Clone As TaskSQLClass = CType(Me.MemberwiseClone, TaskSQLClass)
+        Lv_Clone.Parameters = New List(Of VisualCron.SQLParameterClass)(Me.Parameters)
+        Return Lv_Clone
     End Function
 #End Region
 End Class

@@ -30,9 +30,8 @@ Imports System.ComponentModel
 
 #Region "ICloneable"
 	''' <summary>
-	''' The scalar fields are copied one by one, while the array properties are copied as
-	''' references. The clone therefore shares the same Years, Months, Days, Hours, Minutes and
-	''' Seconds arrays with the original, and changing an element in one shows in the other.
+	''' The scalar fields are copied one by one, and the Years, Months, Days, Hours, Minutes and
+	''' Seconds arrays are copied too, so changing an element in one leaves the other alone.
 	''' </summary>
 	Public Shadows Function Clone() As Object Implements System.ICloneable.Clone
 		Dim timeException As New TimeExceptionClass()
@@ -49,29 +48,29 @@ Imports System.ComponentModel
 		timeException.AllYears = AllYears
 		timeException.DayBetweenStart = DayBetweenStart
 		timeException.DayBetweenStop = DayBetweenStop
-		timeException.Days = Days
+		timeException.Days = CType(Days.Clone, Boolean())
 		timeException.DaysIsBetween = DaysIsBetween
 		timeException.DayType = DayType
 		timeException.HourBetweenStart = HourBetweenStart
 		timeException.HourBetweenStop = HourBetweenStop
-		timeException.Hours = Hours
+		timeException.Hours = CType(Hours.Clone, Boolean())
 		timeException.HoursIsBetween = HoursIsBetween
 		timeException.MinuteBetweenStart = MinuteBetweenStart
 		timeException.MinuteBetweenStop = MinuteBetweenStop
-		timeException.Minutes = Minutes
+		timeException.Minutes = CType(Minutes.Clone, Boolean())
 		timeException.MinutesIsBetween = MinutesIsBetween
 		timeException.MonthBetweenStart = MonthBetweenStart
 		timeException.MonthBetweenStop = MonthBetweenStop
-		timeException.Months = Months
+		timeException.Months = CType(Months.Clone, Boolean())
 		timeException.MonthsIsBetween = MonthsIsBetween
 		timeException.SecondBetweenStart = SecondBetweenStart
 		timeException.SecondBetweenStop = SecondBetweenStop
-		timeException.Seconds = Seconds
+		timeException.Seconds = CType(Seconds.Clone, Boolean())
 		timeException.SecondsIsBetween = SecondsIsBetween
 		timeException.YearBetweenStart = YearBetweenStart
 		timeException.YearBetweenStop = YearBetweenStop
 		timeException.YearIsBetween = YearIsBetween
-		timeException.Years = Years
+		timeException.Years = CType(Years.Clone, Integer())
 
 		Return timeException
 	End Function

@@ -16,13 +16,16 @@ Imports System.ComponentModel
 #Region "ICloneable"
 	''' <summary>
 	''' Copies Name, Description and Id into a fresh instance, whose TimeExceptions list is a new
-	''' ArrayList of its own.
+	''' ArrayList of its own that holds a copy of each time exception.
 	''' </summary>
 	Public Shadows Function Clone() As Object Implements System.ICloneable.Clone
 		Dim timeExceptionCollection As New TimeExceptionCollectionClass()
 		timeExceptionCollection.Name = Name
 		timeExceptionCollection.Description = Description
 		timeExceptionCollection.Id = Id
+		For Each timeException As TimeExceptionClass In TimeExceptions
+			timeExceptionCollection.TimeExceptions.Add(timeException.Clone)
+		Next
 
 		Return timeExceptionCollection
 	End Function

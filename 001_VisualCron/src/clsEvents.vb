@@ -461,10 +461,13 @@ End Class
 
     ''' <summary>
     ''' MemberwiseClone copies every field value as it is, so fields added later need no change
-    ''' here.
+    ''' here; the two lists are then copied, so the copy's filters are its own.
     ''' </summary>
     Public Function CloneType() As FileEventClass
-        Return CType(Me.MemberwiseClone, FileEventClass)
+        Dim o As FileEventClass = CType(Me.MemberwiseClone, FileEventClass)
+        o.NotifyFilters = CType(Me.NotifyFilters.Clone, ArrayList)
+        o.ChangeTypes = CType(Me.ChangeTypes.Clone, ArrayList)
+        Return o
     End Function
 End Class
 #End Region
@@ -714,7 +717,7 @@ End Class
         o.Machine = Me.Machine
         o.NetworkCredential = Me.NetworkCredential
         o.ServiceName = Me.ServiceName
-        o.ServiceStatusArray = Me.ServiceStatusArray
+        o.ServiceStatusArray = CType(Me.ServiceStatusArray.Clone, ArrayList)
         Return o
     End Function
 End Class

@@ -57,7 +57,7 @@ Public Class Form1
         Dim blnFound As Boolean = False
 
         For Each NetworkCredential In Credentials.Values
-            If NetworkCredential.UserName Is bytUserName And bytPassWord Is NetworkCredential.PassWord And EncryptionAPI.EncryptToByte(strDomain) Is NetworkCredential.Domain Then
+            If StructuralComparisons.StructuralEqualityComparer.Equals(NetworkCredential.UserName, bytUserName) And StructuralComparisons.StructuralEqualityComparer.Equals(bytPassWord, NetworkCredential.PassWord) And StructuralComparisons.StructuralEqualityComparer.Equals(EncryptionAPI.EncryptToByte(strDomain), NetworkCredential.Domain) Then
                 blnFound = True
                 Return NetworkCredential
             End If
@@ -212,7 +212,7 @@ Public Class Form1
                 Case VisualCronService.JobAPI.Types.WMI
             End Select
 
-            Jobs.Add(JobClass.Id, JobClass)
+            Jobs(JobClass.Id) = JobClass
         Next
         ' Both files are written only after every job is converted, so credentials created during
         ' conversion are included.
