@@ -36,7 +36,8 @@ Public Class JobTests
         Assert.NotSame(job.Tasks(0), copy.Tasks(0))
         Assert.Equal(job.Tasks(1).Id, copy.Tasks(1).Id)
         Assert.NotSame(job.Triggers, copy.Triggers)
-        Assert.Same(job.Triggers(0), copy.Triggers(0))
+        Assert.NotSame(job.Triggers(0), copy.Triggers(0))
+        Assert.Equal(job.Triggers(1).Id, copy.Triggers(1).Id)
         Assert.NotSame(job.StartNotifications, copy.StartNotifications)
         Assert.Equal({"mail"}, copy.StartNotifications.Cast(Of String))
         copy.TimeOut.Hours = 3
@@ -45,6 +46,10 @@ Public Class JobTests
         Assert.Equal(0, copy.Stats.NoExecutes)
         Assert.Equal(DateTime.MinValue, copy.Stats.DateLastExecution)
         Assert.Equal(5, job.Stats.NoExecutes)
+
+        Dim triggerId = job.Triggers(0).Id
+        copy.CreateNewIds()
+        Assert.Equal({job.Id, triggerId}, {job.Triggers(0).JobId, job.Triggers(0).Id})
     End Sub
 
     <Fact>

@@ -18,6 +18,9 @@ Public Class TaskTests
         task.PGP.Recipients.Add(New PGPUserItemClass)
         task.Email.Attachments.Add(New AttachmentClass)
         task.SQL.Parameters.Add(New SQLParameterClass)
+        task.Conditions.Add("disk")
+        task.ErrorNotifications.Add("mail")
+        task.TimeOut.Minutes = 5
         task.Stats.Result = "Success"
         task.Stats.NoExecutes = 4
         task.Stats.ExitCode = 1
@@ -39,6 +42,12 @@ Public Class TaskTests
         copy.SQL.Parameters.Clear()
         Assert.Single(task.Email.Attachments)
         Assert.Single(task.SQL.Parameters)
+        copy.Conditions.Clear()
+        copy.ErrorNotifications.Clear()
+        copy.TimeOut.Minutes = 10
+        Assert.Equal({"disk"}, task.Conditions)
+        Assert.Equal({"mail"}, task.ErrorNotifications.Cast(Of String))
+        Assert.Equal(5, task.TimeOut.Minutes)
         Assert.Equal({"Not run yet", "0", "0", "Waiting"}, {copy.Stats.Result, CStr(copy.Stats.NoExecutes), CStr(copy.Stats.ExitCode), copy.Stats.Status.ToString})
         Assert.Equal({"Success", "4", "1", "Running"}, {task.Stats.Result, CStr(task.Stats.NoExecutes), CStr(task.Stats.ExitCode), task.Stats.Status.ToString})
     End Sub

@@ -6,7 +6,7 @@ Public Class TriggerTests
     Private Shared ReadOnly EventParts As Reflection.FieldInfo() = GetType(EventClass).GetFields.Where(Function(f) f.FieldType.IsClass).ToArray
 
     <Fact>
-    Public Sub TriggersCloneType_SharesTheTriggers_TriggerCloneCopiesItsRuleAndEvent()
+    Public Sub TriggersCloneType_CopiesTheTriggers_TriggerCloneCopiesItsRuleAndEvent()
         Dim job As New JobClass
         Dim time = job.NewTrigger(TriggerClass.TriggerT.TimeType)
         time.Description = "nightly"
@@ -17,7 +17,7 @@ Public Class TriggerTests
         [event].TEvent.FileEvent.ChangeTypes.Add(IO.WatcherChangeTypes.Created)
         [event].TEvent.ServiceEvent.ServiceStatusArray.Add(ServiceProcess.ServiceControllerStatus.Stopped)
         job.Triggers.AddRange({time, [event]})
-        Assert.Same(time, job.Triggers.CloneType(0))
+        Assert.NotSame(time, job.Triggers.CloneType(0))
 
         Dim copy = time.CloneType
         Assert.Equal({time.Id, time.JobId, "nightly", "90"}, {copy.Id, copy.JobId, copy.Description, CStr(copy.TimeOutMinutes)})

@@ -277,11 +277,14 @@ Public Class TaskClass
     End Sub
     Public Function CloneType() As TaskClass
         ' MemberwiseClone copies every field as it stands. Id, JobId, Name, Order and TaskType
-        ' carry over unchanged, so the copy has the same Id as the source. Reference fields
-        ' not replaced below are shared by the copy and the source, so a change through one
-        ' shows in the other. These are TimeOut, the three notification collections and
-        ' Conditions.
+        ' carry over unchanged, so the copy has the same Id as the source. TimeOut, the three
+        ' notification collections and Conditions are then copied, so the copy's are its own.
         Dim b As TaskClass = CType(MemberwiseClone(), TaskClass)
+        b.TimeOut = TimeOut.CloneType
+        b.StartNotifications = StartNotifications.CloneType
+        b.CompleteNotifications = CompleteNotifications.CloneType
+        b.ErrorNotifications = ErrorNotifications.CloneType
+        b.Conditions = New List(Of String)(Conditions)
 
         ' Each setting object is replaced by its own Clone, so edits to the copy's settings do
         ' not reach the source. A setting that is Nothing in the source stays Nothing in the

@@ -30,13 +30,12 @@
     End Property
 
     ''' <summary>
-    ''' Adds the same trigger instances, so the copy shares its triggers with this list; only the
-    ''' list itself is new.
+    ''' Adds a copy of each trigger, so the copy's triggers are its own.
     ''' </summary>
     Public Function CloneType() As Triggers
         Dim ts As New Triggers
         For Each t As TriggerClass In Me
-            ts.Add(t)
+            ts.Add(t.CloneType)
         Next
         Return ts
     End Function
