@@ -289,12 +289,10 @@ Public Class JobClass
         Select Case tt
             Case TriggerClass.TriggerT.TimeType
                 'Add TimeClass
-                Dim _tt As New TimeClass
-                t.TTime = _tt
+                t.TTime = New TimeClass
             Case TriggerClass.TriggerT.EventType
                 'Add EventClass
-                Dim _et As New EventClass
-                t.TEvent = _et
+                t.TEvent = New EventClass
                 t.TEvent.SetToSomething()
         End Select
         Return t
@@ -306,9 +304,7 @@ Public Class JobClass
     ''' either Name is Nothing.
     ''' </summary>
     Public Function CompareTo(ByVal obj As Object) As Integer Implements System.IComparable.CompareTo
-        Dim in2 As JobClass
-        in2 = CType(obj, JobClass)
-        Return Name.CompareTo(in2.Name)
+        Return Name.CompareTo(CType(obj, JobClass).Name)
     End Function
 End Class
 
