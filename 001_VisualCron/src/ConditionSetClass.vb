@@ -51,7 +51,7 @@ Imports System.ComponentModel
     End Property
 
 	Public Overloads Function CloneType() As ConditionSetClass
-		Dim conditionSet As New ConditionSetClass()
+		Dim conditionSet As ConditionSetClass
         ' MemberwiseClone copies the Id and shares the four action objects with the original, so
         ' only Conditions is replaced afterwards.
         conditionSet = CType(MemberwiseClone(), ConditionSetClass)

@@ -268,7 +268,7 @@ Public Class FTPCommandClass
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
 
-        Dim objFC As New FTPCommandClass
+        Dim objFC As FTPCommandClass
         ' At this point MemberwiseClone has left the clone pointing at this instance's
         ' sub-objects. The steps below replace them with copies.
         objFC = CType(MemberwiseClone(), FTPCommandClass)

@@ -78,9 +78,7 @@ Public Class SSHCommandClass
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
 
-        Dim objC As SSHCommandClass = CType(MemberwiseClone(), SSHCommandClass)
-
-        Return objC
+        Return MemberwiseClone()
 
     End Function
     ''' <summary>

@@ -122,10 +122,9 @@
     ''' the clone's list leaves the source list alone.
     ''' </summary>
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim objClone As New TaskArchiveClass, lstArchiveItem As List(Of ArchiveItemClass)
+        Dim objClone As TaskArchiveClass, lstArchiveItem As List(Of ArchiveItemClass)
         Dim objArchiveItem As ArchiveItemClass
-        ' MemberwiseClone replaces the object created above. The PassWord array is still shared
-        ' with the source after this.
+        ' The PassWord array is still shared with the source after MemberwiseClone.
         objClone = CType(Me.MemberwiseClone, TaskArchiveClass)
         lstArchiveItem = New List(Of ArchiveItemClass)
         For Each objArchiveItem In ArchiveItems

@@ -15,18 +15,16 @@ Public Class TaskCopyFileClass
 #End Region
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim Lv_Clone As New TaskCopyFileClass
-        With Me
-            ' The shallow copy still points at the original FileCopyItems list, so that list is
-            ' replaced with a new list of cloned items.
-            Lv_Clone = CType(Me.MemberwiseClone, TaskCopyFileClass)
+        Dim Lv_Clone As TaskCopyFileClass
+        ' The shallow copy still points at the original FileCopyItems list, so that list is
+        ' replaced with a new list of cloned items.
+        Lv_Clone = CType(Me.MemberwiseClone, TaskCopyFileClass)
 
-            Dim FileCopyItemsTemp As New List(Of TaskCopyFileItemClass)
-            For Each item As TaskCopyFileItemClass In Me.FileCopyItems
-                FileCopyItemsTemp.Add(CType(item.Clone(), TaskCopyFileItemClass))
-            Next
-            Lv_Clone.FileCopyItems = FileCopyItemsTemp
-        End With
+        Dim FileCopyItemsTemp As New List(Of TaskCopyFileItemClass)
+        For Each item As TaskCopyFileItemClass In Me.FileCopyItems
+            FileCopyItemsTemp.Add(CType(item.Clone(), TaskCopyFileItemClass))
+        Next
+        Lv_Clone.FileCopyItems = FileCopyItemsTemp
         Return Lv_Clone
     End Function
 

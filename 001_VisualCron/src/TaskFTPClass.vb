@@ -41,18 +41,16 @@ Public Class TaskFTPClass
     End Function
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim Lv_Clone As New TaskFTPClass
-        With Me
-            ' The shallow copy still points at the original FTPCommands list, so that list is
-            ' replaced below with a new list of cloned commands.
-            Lv_Clone = CType(Me.MemberwiseClone, TaskFTPClass)
+        Dim Lv_Clone As TaskFTPClass
+        ' The shallow copy still points at the original FTPCommands list, so that list is
+        ' replaced below with a new list of cloned commands.
+        Lv_Clone = CType(Me.MemberwiseClone, TaskFTPClass)
 
-            Dim FTPCommandsTemp As New List(Of FTPCommandClass)
-            For Each item As FTPCommandClass In Me.FTPCommands
-                FTPCommandsTemp.Add(CType(item.Clone(), FTPCommandClass))
-            Next
-            Lv_Clone.FTPCommands = FTPCommandsTemp
-        End With
+        Dim FTPCommandsTemp As New List(Of FTPCommandClass)
+        For Each item As FTPCommandClass In Me.FTPCommands
+            FTPCommandsTemp.Add(CType(item.Clone(), FTPCommandClass))
+        Next
+        Lv_Clone.FTPCommands = FTPCommandsTemp
         Return Lv_Clone
     End Function
 

@@ -233,21 +233,19 @@ Public Class TaskPGPClass
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
         Dim Lv_Clone As TaskPGPClass
-        With Me
-            ' The shallow copy still points at the original Recipients and Signers lists, so each
-            ' one is replaced with a new list of cloned items in the same order.
-            Lv_Clone = CType(Me.MemberwiseClone, TaskPGPClass)
+        ' The shallow copy still points at the original Recipients and Signers lists, so each
+        ' one is replaced with a new list of cloned items in the same order.
+        Lv_Clone = CType(Me.MemberwiseClone, TaskPGPClass)
 
-            Lv_Clone.Recipients = New List(Of PGPUserItemClass)
-            For Each item As PGPUserItemClass In Me.Recipients
-                Lv_Clone.Recipients.Add(CType(item.Clone(), PGPUserItemClass))
-            Next
+        Lv_Clone.Recipients = New List(Of PGPUserItemClass)
+        For Each item As PGPUserItemClass In Me.Recipients
+            Lv_Clone.Recipients.Add(CType(item.Clone(), PGPUserItemClass))
+        Next
 
-            Lv_Clone.Signers = New List(Of PGPUserItemClass)
-            For Each item As PGPUserItemClass In Me.Signers
-                Lv_Clone.Signers.Add(CType(item.Clone(), PGPUserItemClass))
-            Next
-        End With
+        Lv_Clone.Signers = New List(Of PGPUserItemClass)
+        For Each item As PGPUserItemClass In Me.Signers
+            Lv_Clone.Signers.Add(CType(item.Clone(), PGPUserItemClass))
+        Next
         Return Lv_Clone
     End Function
 

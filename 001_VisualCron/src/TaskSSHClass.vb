@@ -63,18 +63,16 @@ Public Class TaskSSHClass
     End Function
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim Lv_Clone As New TaskSSHClass
-        With Me
-            ' The shallow copy still points at the original Commands list, so that list is
-            ' replaced with a new list of cloned commands.
-            Lv_Clone = CType(Me.MemberwiseClone, TaskSSHClass)
+        Dim Lv_Clone As TaskSSHClass
+        ' The shallow copy still points at the original Commands list, so that list is
+        ' replaced with a new list of cloned commands.
+        Lv_Clone = CType(Me.MemberwiseClone, TaskSSHClass)
 
-            Dim Temp As New List(Of SSHCommandClass)
-            For Each item As SSHCommandClass In Me.Commands
-                Temp.Add(CType(item.Clone(), SSHCommandClass))
-            Next
-            Lv_Clone.Commands = Temp
-        End With
+        Dim Temp As New List(Of SSHCommandClass)
+        For Each item As SSHCommandClass In Me.Commands
+            Temp.Add(CType(item.Clone(), SSHCommandClass))
+        Next
+        Lv_Clone.Commands = Temp
 
         Return Lv_Clone
     End Function

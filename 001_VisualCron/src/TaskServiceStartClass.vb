@@ -68,7 +68,7 @@ Public Class TaskServiceStartClass
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
 
-        Dim objCl As New TaskServiceStartClass
+        Dim objCl As TaskServiceStartClass
         ' MemberwiseClone leaves the clone sharing this instance's Arguments list, so the list is
         ' replaced below.
         objCl = CType(MemberwiseClone(), TaskServiceStartClass)
