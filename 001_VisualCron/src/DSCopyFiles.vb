@@ -1,8 +1,5 @@
-''' <summary>
-''' A separate class from DSCopyFiles, so members added here never extend it.
-''' </summary>
-Friend Class DSCopyFile 
-Public Class DSCopyFilesDataTable
+Partial Class DSCopyFiles
+Partial Class CopyFilesDataTable
 
 End Class
 
